@@ -48,9 +48,9 @@ Partial Public Class frmSourPerson
 
         'gemeinsame Verzeichnisse festlegen
         Base.GetProjectDirs(ProjectAppDir, ProjectLngDir)
-        ' Drops the last path segment, so "C:\Prog\Sub" becomes "C:\Prog". sAppDir must contain at
-        ' least one backslash here.
-        sAppDir = sAppDir.Substring(0, sAppDir.LastIndexOf("\"))
+        ' Drops the last path segment, so "C:\Prog\Sub" becomes "C:\Prog" and "/opt/Prog/Sub"
+        ' becomes "/opt/Prog" (Mono writes the path with "/").
+        sAppDir = sAppDir.Substring(0, sAppDir.LastIndexOfAny({"\"c, "/"c}))
         ' The user subfolder depends on whether OFB.exe sits in the parent application folder:
         ' "\OFB" if it does, otherwise "\GedcomSerPro".
         sUsrDir = sUsrDir & IIf(IO.File.Exists(sAppDir & "\OFB.exe"), "\OFB", "\GedcomSerPro")

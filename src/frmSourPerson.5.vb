@@ -4,7 +4,7 @@ Imports OFB_Base.OFB_Base
 Partial Public Class frmSourPerson
     Inherits System.Windows.Forms.Form
 
-    Public Sub TransData(ByVal s As String, ByVal u As String)      'Daten von ShowExpl uebernehmen (=Ausfuellen der Controls)
+    Public Sub TransData(ByVal s As String, Optional ByVal u As String = "")      'Daten von ShowExpl uebernehmen (=Ausfuellen der Controls)
         If s.Length > 0 Then
             Dim i As String()
             Dim sExp As String
