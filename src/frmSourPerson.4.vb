@@ -174,9 +174,8 @@ Partial Public Class frmSourPerson
             txtPlacBue.BackColor = If(txtPlacBue.Text.Length = 0, Color.Pink, SystemColors.Window)
         End If
 
-        ' chkPlacBue does not count as a person place filter. It has its own count and text
-        ' fields.
-        boPersSel(5) = boPlacSel(0) OrElse boPlacSel(1) OrElse boPlacSel(2)
+        ' chkPlacBue counts as a person place filter too; it has its own count and text fields.
+        boPersSel(5) = boPlacSel(0) OrElse boPlacSel(1) OrElse boPlacSel(2) OrElse boPlacSel(3)
     End Sub
     Private Sub ChkPlacBue_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPlacBue.CheckedChanged
         pnlPlacBue.Enabled = chkPlacBue.Checked

@@ -234,9 +234,9 @@ Partial Public Class frmSourPerson
         ' enabled and the normal background restored.
         Dim sTssWrt As String = ""
         If txtGedDatei.Text.Length = 0 Then
-            sTssWrt = lMs(10)
-        ElseIf Not File.Exists(txtGedDatei.Text) Then
             sTssWrt = lMs(11)
+        ElseIf Not File.Exists(txtGedDatei.Text) Then
+            sTssWrt = lMs(10)
         End If
         WriteTss(sTssWrt)
         txtGedDatei.BackColor = CType(IIf(sTssWrt.Length > 0, Color.Pink, SystemColors.Control), Color)

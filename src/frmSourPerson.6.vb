@@ -155,7 +155,7 @@ Partial Public Class frmSourPerson
         boSou = rdbRecord.Checked
         boRep = False
         boNot = boPersSel(4)
-        For ix As Integer = 0 To bSourSelAnz
+        For ix As Integer = 0 To bSourSelAnz - 1
             ' Source selection codes 3, 7 and 10 need NOTE records, codes 8, 9 and 10 need REPO
             ' records.
             boNot = (boNot OrElse _
@@ -553,7 +553,8 @@ EndOfRec:
             Case 4
                 br = sPersSelNote.Clone
         End Select
-        sTxt = sTxt.ToLower
+        ' Note ids stay as they stand in the file ("@N1@"), as aIdNI holds them.
+        If idx <> 4 OrElse Not sTxt.StartsWith(sR) Then sTxt = sTxt.ToLower
         Select Case idx
             Case Is <= 3 ' SN/GN System SEX REL
                 For ixx As Integer = 0 To br.Length - 1

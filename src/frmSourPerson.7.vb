@@ -584,8 +584,8 @@ Partial Public Class frmSourPerson
     'Eliminiere Spezielle Zeichen
     sEliSpChar = txtEliSoZei.Text.Replace(" ", "") : iEliSpChar = sEliSpChar.Length
 
-    ' Sorting is done only when there are at least three persons (iP > 1).
-    If iP > 1 Then AusSortPerson()
+    ' Sorting is done when there are at least two persons (iP > 0).
+    If iP > 0 Then AusSortPerson()
 
   End Sub
 

@@ -428,7 +428,7 @@ Partial Public Class frmSourPerson
             ToolTip1.SetToolTip(cmdEditGed, "Edit the ged-file by the text editor")
             ToolTip1.SetToolTip(cmdHilfe, "Opens description")
             ToolTip1.SetToolTip(cmdNeu, "Initialize values")
-            ToolTip1.SetToolTip(cmdInit, "Starts analysis")
+            ToolTip1.SetToolTip(cmdInit, "Initialize values")
             ToolTip1.SetToolTip(cmdStart, "Starts analysis")
             ToolTip1.SetToolTip(cmdEditLog, "Edit the log-file by the text editor")
             ToolTip1.SetToolTip(cmdClose, "Closes the program")
