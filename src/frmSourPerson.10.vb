@@ -366,9 +366,11 @@ Partial Public Class frmSourPerson
     If cTyp = "F"c Then aFamId.Add(sId) : aFamDat.Add(sDat.TrimStart("¤"c))
 
     ' 0 index into aIndiId, 1 surname, 2 given name, 3 sort date, 4 families for the list
+    ' aIndiId and aIdIor (the rows of sDaI) both follow the file's order
     ReDim sSrt(4, iP)
+    iRw = -1
     For iX = 0 To iP
-      iRw = aIdIor.IndexOf(aIndiId(iX))
+      iRw = aIdIor.IndexOf(aIndiId(iX), iRw + 1)
       sSrt(0, iX) = iX
       sSrt(1, iX) = sDaI(1, iRw).TrimStart("¤"c).Split("¤"c)(0)
       sSrt(2, iX) = sDaI(2, iRw).TrimStart("¤"c).Split("¤"c)(0)
