@@ -234,14 +234,15 @@ Namespace OFB_Base
             For i As Integer = 0 To sMon.Length - 1
                 bMon(i) = i Mod 12 + 1
             Next
-            Dim opens As New List(Of Integer), closesAnd As New List(Of Integer), closesTo As New List(Of Integer)
+            ' each set of ten words ends with BET AND FROM TO (ZW UND VON BIS)
+            Dim closedByAnd As New List(Of Integer), closedByTo As New List(Of Integer)
             For i As Integer = 6 To sDatV.Length - 1 Step 10
                 bDatV(i) = 1 : bDatV(i + 1) = 2 : bDatV(i + 2) = 1 : bDatV(i + 3) = 2
-                closesAnd.Add(i)
-                closesTo.Add(i + 2)
+                closedByAnd.Add(i)
+                closedByTo.Add(i + 2)
             Next
-            iV2And = closesAnd.ToArray()
-            iV2To = closesTo.ToArray()
+            iV2And = closedByAnd.ToArray()
+            iV2To = closedByTo.ToArray()
         End Sub
 
         ''' <summary>Sorted, each value once.</summary>
