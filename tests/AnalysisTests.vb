@@ -42,6 +42,8 @@ Public Class AnalysisTests
 0 @F2@ FAM
 1 HUSB @I2@
 1 WIFE @I4@
+0 @F3@ FAM
+1 HUSB @I9@
 0 @S1@ SOUR
 1 TITL Kirchenbuch Bern
 1 REPO @R1@
@@ -115,6 +117,7 @@ Public Class AnalysisTests
             Assert.Equal("I2 I1", FormHelper.Listed(html))
             Assert.Contains("FAM: </span>@F1@", html)
             Assert.DoesNotContain("FAM: </span>@F2@", html)
+            Assert.Contains(f.Msg(18).Replace("%1", "@I9@").Replace("%2", "@F3@"), IO.File.ReadAllText(IO.Path.Combine(f.Dir, "tree.log")))
             f.Form.chkOutFam.Checked = True
             Assert.Contains("FAM: </span>@F2@", f.Run(Tree))
         End Using
