@@ -337,33 +337,30 @@ Partial Public Class frmSourPerson
     Dim iX, iRw As Integer
 
     oFiR = FileOpen4Read(sGedFile, boUtf8)
-    tx = oFiR.ReadLine
-    Do While Not tx Is Nothing
-      tx = tx.TrimStart
-      If tx Like "# [@_A-Z]*" Then
-        If tx.StartsWith("0") Then
-          If cTyp = "I"c Then aIndiId.Add(sId) : aIndiDat.Add(sDat.TrimStart("¤"c))
-          If cTyp = "F"c Then aFamId.Add(sId) : aFamDat.Add(sDat.TrimStart("¤"c))
-          iX = tx.IndexOf("@ ")
-          sId = If(iX < 2, "", tx.Substring(2, iX - 1))
-          sDat = ""
-          cTyp = "X"c
-          If tx Like "0 @*@ INDI*" AndAlso aSelI.BinarySearch(sId) > -1 Then cTyp = "I"c
-          If tx Like "0 @*@ FAM*" AndAlso aIdFout.BinarySearch(sId) > -1 Then cTyp = "F"c
+    Do
+      tx = oFiR.ReadLine
+      If tx IsNot Nothing Then tx = tx.TrimStart
+      ' A level-0 line, or the end of the file, closes the record read so far.
+      If tx Is Nothing OrElse tx Like "0 [@_A-Z]*" Then
+        If cTyp = "I"c Then aIndiId.Add(sId) : aIndiDat.Add(sDat.TrimStart("¤"c))
+        If cTyp = "F"c Then aFamId.Add(sId) : aFamDat.Add(sDat.TrimStart("¤"c))
+        If tx Is Nothing Then Exit Do
+        iX = tx.IndexOf("@ ")
+        sId = If(iX < 2, "", tx.Substring(2, iX - 1))
+        sDat = ""
+        cTyp = "X"c
+        If tx Like "0 @*@ INDI*" AndAlso aSelI.BinarySearch(sId) > -1 Then cTyp = "I"c
+        If tx Like "0 @*@ FAM*" AndAlso aIdFout.BinarySearch(sId) > -1 Then cTyp = "F"c
+      ElseIf tx Like "# [@_A-Z]*" Then
+        If tx.IndexOf(" CONT") = 1 Then tx = tx.Replace(" CONT", " CONC, ")
+        If tx.IndexOf(" CONC") = 1 Then
+          sDat &= tx.Substring(6)
         Else
-          If tx.IndexOf(" CONT") = 1 Then tx = tx.Replace(" CONT", " CONC, ")
-          If tx.IndexOf(" CONC") = 1 Then
-            sDat &= tx.Substring(6)
-          Else
-            sDat &= "¤" & tx
-          End If
+          sDat &= "¤" & tx
         End If
       End If
-      tx = oFiR.ReadLine
     Loop
     oFiR.Close()
-    If cTyp = "I"c Then aIndiId.Add(sId) : aIndiDat.Add(sDat.TrimStart("¤"c))
-    If cTyp = "F"c Then aFamId.Add(sId) : aFamDat.Add(sDat.TrimStart("¤"c))
 
     ' 0 index into aIndiId, 1 surname, 2 given name, 3 sort date, 4 families for the list
     ' aIndiId and aIdIor (the rows of sDaI) both follow the file's order
