@@ -264,9 +264,11 @@ Partial Public Class frmSourPerson
         Else
             sGedFile = txtGedDatei.Text.ToLower
             ' Lower-cases the whole path first. Example: "C:\Data\Tree.GED" gives
-            ' "c:\data\tree_sope.html" and "c:\data\tree.log".
-            sPersFile = sGedFile.Replace(".ged", "_sope.html")                  ' gedcom file: _sope.html
-            sLogFile = sGedFile.Replace(".ged", ".log")
+            ' "c:\data\tree_sope.html" and "c:\data\tree.log"; without the extension ".ged" the
+            ' whole name is kept: "tree.txt" gives "tree.txt_sope.html" and "tree.txt.log".
+            Dim sGedName As String = If(Path.GetExtension(sGedFile) = ".ged", Path.ChangeExtension(sGedFile, Nothing), sGedFile)
+            sPersFile = sGedName & "_sope.html"                                 ' gedcom file: _sope.html
+            sLogFile = sGedName & ".log"
         End If
     End Sub
 #End Region
@@ -327,10 +329,11 @@ Partial Public Class frmSourPerson
 
         oFiR = New StreamReader(sUssdFile, System.Text.Encoding.Default)
         sTxt = oFiR.ReadLine
-        ' Only the first five characters after the last space of the first line are compared, so
-        ' "x 0.9.1" gives 0.9.1 and a rewrite, while "x 0.9.2" does not. An empty file or a
-        ' shorter last word throws here, before any setting is read.
-        Dim boWriteUserGuide4New As Boolean = (New Version(CType(sTxt.Substring(1 + sTxt.LastIndexOf(" ")).Substring(0, 5), String)) < New Version("0.9.2"))
+        ' The word after the last space of the first line is the version: "x 0.9.1" gives a
+        ' rewrite, "x 0.9.2" and "x 1.10.0" do not. An empty file or a word that is no version
+        ' counts as old.
+        Dim vUssd As Version = Nothing
+        Dim boWriteUserGuide4New As Boolean = Not Version.TryParse(If(sTxt, "").Substring(1 + If(sTxt, "").LastIndexOf(" ")), vUssd) OrElse vUssd < New Version("0.9.2")
 
         Do While Not sTxt Is Nothing
             If Not sTxt.StartsWith("//") AndAlso sTxt.Length <> 0 Then

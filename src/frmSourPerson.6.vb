@@ -20,8 +20,8 @@ Partial Public Class frmSourPerson
             ' The scan runs only when ReadHeaderData returns False.
             If Not ReadHeaderData() Then
 
-                ' Retries deleting and opening the log until it works; Cancel leaves the handler
-                ' before any data is read.
+                ' Retries deleting and opening the log until it works; Cancel ends the run before
+                ' any data is read.
                 Do
                     Try
                         If File.Exists(sLogFile) Then
@@ -40,7 +40,7 @@ Partial Public Class frmSourPerson
                                                 MessageBoxButtons.RetryCancel, _
                                                 MessageBoxIcon.Error)
                         If iResp = Windows.Forms.DialogResult.Cancel Then
-                            Return
+                            GoTo EndOfRun
                         End If
                     End Try
                 Loop
@@ -50,7 +50,8 @@ Partial Public Class frmSourPerson
                 ' With SOUR records present and rdbEmbed checked, the run stops after reading.
                 If iRecS > 0 AndAlso rdbEmbed.Checked Then
                     MessageBox.Show(lMs(21), lMs(24), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Return
+                    oFiLog.Close()
+                    GoTo EndOfRun
                 End If
 
                 WriteTss(lMs(17)) ' Scanning GED-Data
@@ -102,6 +103,7 @@ Partial Public Class frmSourPerson
             WriteTss(lMs(4)) ' Start mit vorgaben nicht möglich/Kriterien unvollständig
         End If
 
+EndOfRun:
         cmdBrowser.Enabled = True
         cmdNeu.Enabled = True
         cmdEditLog.Enabled = True
@@ -323,7 +325,6 @@ Partial Public Class frmSourPerson
                             iRecF += 1
                         Case "S"c ' SOUR
                             If boSou OrElse boOutIdDat Then GetSourRec()
-                            GetSourRec()
                             iRecS += 1
                         Case "N"c ' NOTE
                             If boNot OrElse boOutIdDat Then ScanNoteRec()

@@ -508,8 +508,8 @@ Partial Public Class frmSourPerson
 
     'Pers File Ausgabe
     Dim sZei As String
-    Dim iSzF As Integer
-    iSzF = CInt(GetFileSize(sPersFile, "M"c))
+    Dim iSzF As Double
+    iSzF = GetFileSize(sPersFile, "M"c)
     If iSzF >= 0.5 Then sSzF = " - (" & iSzF.ToString("F1") & " MB)"
     sZei = sPersFile
     BuildShortPath(sZei, 350, tssLabel.Font)

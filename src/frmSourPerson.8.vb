@@ -231,7 +231,6 @@ Partial Public Class frmSourPerson
                 If sMa1.Length > 0 Then sT1 &= sMa1
                 sT1 &= sSou & sNot
 
-                sAll = sSou.TrimStart(";"c) & sAll
                 If sAll.StartsWith(";"c) Then
                     sT1 &= sBr & sAll.TrimStart(";"c)
                 Else

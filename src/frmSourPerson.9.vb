@@ -459,8 +459,8 @@ Partial Public Class frmSourPerson
             lMs(2) = "Load a ussd-file or ged-file + define selections"
             lMs(3) = "! File ""%1"" not found"
             lMs(4) = "!Error in definitions - Correct the red fields"
-            sTxt = "%%Release the file by closing the affected program (editor, browser, ...) and then retry."
-            sTxt = sTxt & """Cancel"" will close the program !"
+            sTxt = vbCrLf & vbCrLf & "Release the file by closing the affected program (editor, browser, ...) and then retry."
+            sTxt = sTxt & vbCrLf & """Cancel"" will close the program !"
             lMs(5) = sTxt
             lMs(6) = "Error message in module [ %1 ] for ""%2"": " & vbCrLf
             lMs(7) = vbCrLf & "File couldn't be stored."

@@ -74,6 +74,7 @@ Public Class AnalysisTests
             Assert.Contains("SOUR: </span>Kirchenbuch Bern, REPO: @R1@", html)
             Assert.Contains(f.Msg(30) & "1 INDI, 0 FAM, 0 NOTE, 1 SOUR, 0 REPO", IO.File.ReadAllText(IO.Path.Combine(f.Dir, "tree.log")))
             Assert.StartsWith("List with 1 entries", f.Status)
+            Assert.Equal(2, CType(f.GetField("aSourId"), ArrayList).Count)
         End Using
     End Sub
 
@@ -105,6 +106,13 @@ Public Class AnalysisTests
             Assert.Equal("I1", FormHelper.Listed(f.Run(Embedded)))
             f.Form.rdbLvlAll.Checked = True
             Assert.Equal("I1 I3", FormHelper.Listed(f.Run(Embedded)))
+            ' SOUR records stop an embedded run after reading: OK, and the log is closed
+            Using ok As Process = FormHelper.Answer(f.Msg(24), "Return")
+                f.Run(Tree)
+                Assert.True(ok.WaitForExit(60000))
+            End Using
+            Assert.Contains(f.Msg(29) & "4 INDI", IO.File.ReadAllText(IO.Path.Combine(f.Dir, "tree.log")))
+            Assert.True(f.Form.cmdNeu.Enabled And f.Form.cmdEditLog.Enabled)
         End Using
     End Sub
 
@@ -117,6 +125,8 @@ Public Class AnalysisTests
             Assert.Equal("I2 I1", FormHelper.Listed(html))
             Assert.Contains("FAM: </span>@F1@", html)
             Assert.DoesNotContain("FAM: </span>@F2@", html)
+            ' I1's own source and F1's under each spouse
+            Assert.Equal(3, html.Split({"SOUR: </span>Kirchenbuch Bern"}, StringSplitOptions.None).Length - 1)
             Assert.Contains(f.Msg(18).Replace("%1", "@I9@").Replace("%2", "@F3@"), IO.File.ReadAllText(IO.Path.Combine(f.Dir, "tree.log")))
             f.Form.chkOutFam.Checked = True
             Assert.Contains("FAM: </span>@F2@", f.Run(Tree))
@@ -175,13 +185,20 @@ Public Class AnalysisTests
     End Sub
 
     <Fact>
-    Public Sub ABadHeaderStopsTheRun()
+    Public Sub ABadHeaderOrALogThatCannotBeOpenedStopsTheRun()
         Using f As New FormHelper
             SearchTitle(f, "*")
             Assert.Equal("", f.Run("HEAD" & vbLf & Tree))
             Assert.Equal(f.Msg(20).Substring(1), f.Status)
             Assert.Equal("", f.Run(Tree.Replace("CHAR UTF-8", "CHAR UNICODE")))
             Assert.Equal(f.Msg(19).Substring(1).Replace("%1", "UNICODE"), f.Status)
+            ' the log's place is taken by a folder: Cancel ends the run, the buttons come back
+            IO.Directory.CreateDirectory(IO.Path.Combine(f.Dir, "tree.log"))
+            Using cancel As Process = FormHelper.Answer(f.Msg(8), "Escape")
+                Assert.Equal("", f.Run(Tree))
+                Assert.True(cancel.WaitForExit(60000))
+            End Using
+            Assert.True(f.Form.cmdNeu.Enabled And f.Form.cmdEditLog.Enabled)
         End Using
     End Sub
 

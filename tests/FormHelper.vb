@@ -77,6 +77,23 @@ Friend NotInheritable Class FormHelper
         Return If(IO.File.Exists(list), IO.File.ReadAllText(list), "")
     End Function
 
+    ''' <summary>Loads a control file as cmdUssdLade does after its dialog.</summary>
+    Public Sub LoadUssd(file As String)
+        Invoke("InitFormData")
+        SetField("boLoad", False)
+        Invoke("Add1CmbUssdDatei", file)
+        SetField("boLoad", True)
+        Invoke("UssdLade", "B"c)
+    End Sub
+
+    ''' <summary>
+    ''' Presses key in the message box with this caption once it shows. "--window 0" presses and
+    ''' releases it at the focus alike, so no key stays down when the box closes on the press.
+    ''' </summary>
+    Public Shared Function Answer(caption As String, key As String) As Process
+        Return Process.Start(New ProcessStartInfo("xdotool", $"search --sync --onlyvisible --name ""^{caption}$"" windowfocus --sync key --window 0 {key}") With {.UseShellExecute = False})
+    End Function
+
     ''' <summary>The person ids of the list's rows, in their order.</summary>
     Public Shared Function Listed(html As String) As String
         Return String.Join(" ", Text.RegularExpressions.Regex.Matches(html, "<td>\d+</td><td>&nbsp;</td><td>(\w+)</td>") _

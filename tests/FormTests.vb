@@ -34,6 +34,11 @@ Public Class FormTests
             f.Invoke("TransData", "GedFile", ged & "x")
             Assert.Equal(f.Msg(10), f.Status)
             Assert.Equal(Color.Pink, f.Form.txtGedDatei.BackColor)
+            ' a file without ".ged", in a folder whose name holds it: the list and log go beside it
+            Dim txt As String = Path.Combine(f.Dir, "a.ged", "tree.txt")
+            f.Invoke("TransData", "GedFile", txt)
+            Assert.Equal(txt & "_sope.html", f.GetField("sPersFile"))
+            Assert.Equal(txt & ".log", f.GetField("sLogFile"))
         End Using
     End Sub
 
@@ -85,6 +90,13 @@ Public Class FormTests
             Assert.Equal(saved, loaded)
             Assert.Equal(f.Msg(49), f.Status)
             Assert.True(f.Form.cmdStart.Enabled)
+
+            ' an older entry picked again from the list, after another file was loaded
+            f.LoadUssd(f.WriteFile("other.ussd", f.Msg(45) & vbCrLf & "PersSelect=¤Meier"))
+            Assert.Equal("Meier", f.Form.txtPersSN.Text)
+            f.Form.cmbUssdDatei.SelectedIndex = 1
+            f.Invoke("TransMaskUssdData", New Object() {loaded})
+            Assert.Equal(saved, loaded)
         End Using
     End Sub
 
@@ -96,6 +108,14 @@ Public Class FormTests
             f.Invoke("Add1CmbUssdDatei", ussd)
             Assert.Equal("Müller", f.Form.txtPersSN.Text)
             Assert.Equal(f.Msg(45), File.ReadAllLines(ussd)(0))
+            ' a version with two-digit parts is read and not rewritten; an empty file is rewritten
+            Dim newer As String = f.WriteFile("newer.ussd", "// Steuerdaten, Version 1.10.0" & vbCrLf & "PersSelect=¤Meier")
+            f.LoadUssd(newer)
+            Assert.Equal("Meier", f.Form.txtPersSN.Text)
+            Assert.Equal("// Steuerdaten, Version 1.10.0", File.ReadAllLines(newer)(0))
+            Dim empty As String = f.WriteFile("empty.ussd", "")
+            f.LoadUssd(empty)
+            Assert.Equal(f.Msg(45), File.ReadAllLines(empty)(0))
         End Using
     End Sub
 

@@ -13,7 +13,7 @@ Public Class StartTests
     Public Sub StartShowsTheLicenceMessageAndEnds()
         Using program As Process = RunTool("mono", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SourPerson.exe") & """")
             ' waits for the message box by its caption, lMs(24), and presses OK
-            Using click As Process = RunTool("xdotool", "search --sync --name ""^Program message$"" windowfocus --sync key Return")
+            Using click As Process = RunTool("xdotool", "search --sync --onlyvisible --name ""^Program message$"" windowfocus --sync key --window 0 Return")
                 Assert.True(click.WaitForExit(60000))
             End Using
             Assert.True(program.WaitForExit(30000))
