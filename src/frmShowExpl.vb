@@ -2,7 +2,7 @@ Public Class frmShowExpl
 
 #Region "Eigene Methoden"
 
-  Private Sub FrmMergeOption_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+  Private Sub FrmShowExpl_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     ' Caption comes from the main window's close button.
     cmdClose.Text = My.Forms.frmSourPerson.cmdClose.Text
   End Sub

@@ -20,18 +20,18 @@ Partial Public Class frmSourPerson
     ''' boTagSel and bSourSelAnz.
     ''' </summary>
     Private Sub SetTagColor()
-        Dim _arr(5) As Integer
-        _arr(0) = cmbTag1.SelectedIndex
-        _arr(1) = cmbTag2.SelectedIndex
-        _arr(2) = cmbTag3.SelectedIndex
-        _arr(3) = cmbTag4.SelectedIndex
-        _arr(4) = cmbTag5.SelectedIndex
-        _arr(5) = cmbTag6.SelectedIndex
-        Dim _color(5) As Boolean : For _i As Byte = 0 To 5 : _color(_i) = True : Next
+        Dim iSel(5) As Integer
+        iSel(0) = cmbTag1.SelectedIndex
+        iSel(1) = cmbTag2.SelectedIndex
+        iSel(2) = cmbTag3.SelectedIndex
+        iSel(3) = cmbTag4.SelectedIndex
+        iSel(4) = cmbTag5.SelectedIndex
+        iSel(5) = cmbTag6.SelectedIndex
+        Dim boColor(5) As Boolean : For i As Byte = 0 To 5 : boColor(i) = True : Next
 
         If cmbTag1.SelectedIndex = 0 Then                                               ' disable
             pnlTag1.BackColor = Color.Pink
-            _color(0) = False
+            boColor(0) = False
         Else
             pnlTag1.BackColor = SystemColors.Control
         End If
@@ -39,38 +39,38 @@ Partial Public Class frmSourPerson
         ' Slots must be filled in order. After the first empty slot that is followed by a used
         ' one, every later used slot turns pink. Example: indices (2,0,3,0,0,0) make only slot 3
         ' pink.
-        For _i As Byte = 0 To 4                                                         ' disable subsequently
-            If _arr(_i) = 0 AndAlso _arr(_i + 1) > 0 Then
+        For i As Byte = 0 To 4                                                         ' disable subsequently
+            If iSel(i) = 0 AndAlso iSel(i + 1) > 0 Then
                 ' The first "=" assigns and the second compares: a slot stays Control-coloured
                 ' only if it is empty.
-                For _i2 As Byte = _i + 1 To 5 : _color(_i2) = _arr(_i2) = 0 : Next
+                For i2 As Byte = i + 1 To 5 : boColor(i2) = iSel(i2) = 0 : Next
                 Exit For
             End If
         Next
-        pnlTag2.BackColor = CType(IIf(_color(1), SystemColors.Control, Color.Pink), Color)
-        pnlTag3.BackColor = CType(IIf(_color(2), SystemColors.Control, Color.Pink), Color)
-        pnlTag4.BackColor = CType(IIf(_color(3), SystemColors.Control, Color.Pink), Color)
-        pnlTag5.BackColor = CType(IIf(_color(4), SystemColors.Control, Color.Pink), Color)
-        pnlTag6.BackColor = CType(IIf(_color(5), SystemColors.Control, Color.Pink), Color)
+        pnlTag2.BackColor = CType(IIf(boColor(1), SystemColors.Control, Color.Pink), Color)
+        pnlTag3.BackColor = CType(IIf(boColor(2), SystemColors.Control, Color.Pink), Color)
+        pnlTag4.BackColor = CType(IIf(boColor(3), SystemColors.Control, Color.Pink), Color)
+        pnlTag5.BackColor = CType(IIf(boColor(4), SystemColors.Control, Color.Pink), Color)
+        pnlTag6.BackColor = CType(IIf(boColor(5), SystemColors.Control, Color.Pink), Color)
 
-        txtSour1.BackColor = CType(IIf(_arr(0) <> 0 AndAlso txtSour1.Text = "", Color.Pink, SystemColors.Window), Color)
-        txtSour2.BackColor = CType(IIf(_arr(1) <> 0 AndAlso txtSour2.Text = "", Color.Pink, SystemColors.Window), Color)
-        txtSour3.BackColor = CType(IIf(_arr(2) <> 0 AndAlso txtSour3.Text = "", Color.Pink, SystemColors.Window), Color)
-        txtSour4.BackColor = CType(IIf(_arr(3) <> 0 AndAlso txtSour4.Text = "", Color.Pink, SystemColors.Window), Color)
-        txtSour5.BackColor = CType(IIf(_arr(4) <> 0 AndAlso txtSour5.Text = "", Color.Pink, SystemColors.Window), Color)
-        txtSour6.BackColor = CType(IIf(_arr(5) > 0 AndAlso txtSour6.Text = "", Color.Pink, SystemColors.Window), Color)
+        txtSour1.BackColor = CType(IIf(iSel(0) <> 0 AndAlso txtSour1.Text = "", Color.Pink, SystemColors.Window), Color)
+        txtSour2.BackColor = CType(IIf(iSel(1) <> 0 AndAlso txtSour2.Text = "", Color.Pink, SystemColors.Window), Color)
+        txtSour3.BackColor = CType(IIf(iSel(2) <> 0 AndAlso txtSour3.Text = "", Color.Pink, SystemColors.Window), Color)
+        txtSour4.BackColor = CType(IIf(iSel(3) <> 0 AndAlso txtSour4.Text = "", Color.Pink, SystemColors.Window), Color)
+        txtSour5.BackColor = CType(IIf(iSel(4) <> 0 AndAlso txtSour5.Text = "", Color.Pink, SystemColors.Window), Color)
+        txtSour6.BackColor = CType(IIf(iSel(5) > 0 AndAlso txtSour6.Text = "", Color.Pink, SystemColors.Window), Color)
 
-        iSourSel = CType(_arr.Clone(), Integer())                                       ' for CheckTitle No.
+        iSourSel = CType(iSel.Clone(), Integer())                                       ' for CheckTitle No.
 
         bSourSelAnz = 0
-        For _i As Byte = 0 To iSourTag
-            boTagSel(_i) = False                                                        ' for OutputTitle
+        For i As Byte = 0 To iSourTag
+            boTagSel(i) = False                                                        ' for OutputTitle
         Next
-        For _i As Byte = 0 To 5
-            bSourSelAnz += CType(IIf(iSourSel(_i) > 0, 1, 0), Byte)
+        For i As Byte = 0 To 5
+            bSourSelAnz += CType(IIf(iSourSel(i) > 0, 1, 0), Byte)
             ' boTagSel is indexed by the tag index itself, so it needs at least iSourTag + 1
             ' entries. bSourSelAnz counts every used slot, pink ones included.
-            If iSourSel(_i) > 0 Then boTagSel(iSourSel(_i)) = True
+            If iSourSel(i) > 0 Then boTagSel(iSourSel(i)) = True
         Next
     End Sub
 #End Region
@@ -95,23 +95,23 @@ Partial Public Class frmSourPerson
 #End Region
 #Region " *** OUT ***"
     Private Sub TxtTag_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLvl1.KeyPress, txtLvl2.KeyPress, txtOutTagSup.KeyPress
-        Dim _code As Integer = Asc(e.KeyChar)
-        If _code = 8 Then Exit Sub                                                      ' Backspace is OK
-        If _code >= 48 AndAlso _code <= 57 Then Exit Sub                                ' 0-9 is OK
+        Dim iCode As Integer = Asc(e.KeyChar)
+        If iCode = 8 Then Exit Sub                                                      ' Backspace is OK
+        If iCode >= 48 AndAlso iCode <= 57 Then Exit Sub                                ' 0-9 is OK
 
         ' Besides backspace and digits, only ";" (59), upper-case A..Z (65..90) and "_" (95) are
         ' accepted. Lower-case letters are rejected.
-        If _code <> 59 AndAlso (_code < 65 OrElse _code > 90) AndAlso _code <> 95 Then
+        If iCode <> 59 AndAlso (iCode < 65 OrElse iCode > 90) AndAlso iCode <> 95 Then
             e.Handled = True
         End If
     End Sub
 #End Region
 #Region " *** Date ***"
     Private Sub TxtDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDate1.KeyPress, txtDate2.KeyPress
-        Dim _code As Integer = Asc(e.KeyChar)
-        If _code = 8 Then Exit Sub                                                      ' Backspace is OK
+        Dim iCode As Integer = Asc(e.KeyChar)
+        If iCode = 8 Then Exit Sub                                                      ' Backspace is OK
         ' Dates are digits only. Length 8 is checked in SetDateColor.
-        If _code < 48 OrElse _code > 57 Then e.Handled = True
+        If iCode < 48 OrElse iCode > 57 Then e.Handled = True
     End Sub
 
     Private Sub ChkDate_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkDateMar.CheckedChanged, chkDateDea.CheckedChanged, chkDateBir.CheckedChanged
@@ -195,22 +195,22 @@ Partial Public Class frmSourPerson
     End Sub
 
     Private Sub FillCmbTag(ByRef cmbTag As ComboBox)
-        Dim _index As Integer = cmbTag.SelectedIndex
+        Dim iIndex As Integer = cmbTag.SelectedIndex
         cmbTag.Items.Clear()
         If rdbRecord.Checked Then
             cmbTag.Items.AddRange(sSourTag)
         Else
-            For _i As Byte = 0 To 3
-                cmbTag.Items.Add(sSourTag(_i))
+            For i As Byte = 0 To 3
+                cmbTag.Items.Add(sSourTag(i))
             Next
         End If
         ' Embedded mode lists only tags 0..3, so a previous index above 3 falls back to 0. -1
         ' (nothing selected) is kept.
-        cmbTag.SelectedIndex = CType(IIf(_index > 3, 0, _index), Integer)
+        cmbTag.SelectedIndex = CType(IIf(iIndex > 3, 0, iIndex), Integer)
     End Sub
 #End Region
 #Region " *** Options ***"
-    Private Sub ChkSoNoNL_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkNoteNL.CheckedChanged
+    Private Sub ChkNoteNL_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkNoteNL.CheckedChanged
         ' Note and level-1 line breaks exclude each other. Unchecking the other box re-enters its
         ' handler with Checked False, which does nothing.
         If chkNoteNL.Checked Then chkLvl1NL.Checked = False
@@ -377,10 +377,10 @@ Partial Public Class frmSourPerson
             If cmbUssdDatei.Items.Count = 0 Then
                 cmbUssdDatei.Items.Add(sTxt)
             Else
-                For _i As Integer = cmbUssdDatei.Items.Count - 1 To 0 Step -1
+                For i As Integer = cmbUssdDatei.Items.Count - 1 To 0 Step -1
                     ' Walks backwards so RemoveAt does not shift entries still to be checked.
                     ' Every duplicate goes, so the path appears once, at the top.
-                    If cmbUssdDatei.Items(_i) = sTxt Then cmbUssdDatei.Items.RemoveAt(_i)
+                    If cmbUssdDatei.Items(i) = sTxt Then cmbUssdDatei.Items.RemoveAt(i)
                 Next
                 cmbUssdDatei.Items.Insert(0, sTxt)
             End If
@@ -443,8 +443,8 @@ Partial Public Class frmSourPerson
         oFiW.WriteLine(lMs(46) & Text.Substring(2 + Text.IndexOf("-  ")))
         oFiW.WriteLine(lMs(47))
         ' Needs MskNew entries 0..6. Empty entries are not written.
-        For _i As Byte = 0 To 6
-            If MskNew(_i).Length > 0 Then oFiW.WriteLine(MskNew(_i))
+        For i As Byte = 0 To 6
+            If MskNew(i).Length > 0 Then oFiW.WriteLine(MskNew(i))
         Next
         oFiW.Close()
 

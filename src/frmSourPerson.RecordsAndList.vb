@@ -508,9 +508,9 @@ Partial Public Class frmSourPerson
 
     'Pers File Ausgabe
     Dim sZei As String
-    Dim iSzF As Double
-    iSzF = GetFileSize(sPersFile, "M"c)
-    If iSzF >= 0.5 Then sSzF = " - (" & iSzF.ToString("F1") & " MB)"
+    Dim dSzF As Double
+    dSzF = GetFileSize(sPersFile, "M"c)
+    If dSzF >= 0.5 Then sSzF = " - (" & dSzF.ToString("F1") & " MB)"
     sZei = sPersFile
     BuildShortPath(sZei, 350, tssLabel.Font)
     WriteScrnLog(InsDat(lMs(37), CStr(iP + 1), sZei, "", "") & sSzF)

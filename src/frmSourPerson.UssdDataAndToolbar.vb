@@ -4,24 +4,24 @@ Imports OFB_Base.OFB_Base
 Partial Public Class frmSourPerson
     Inherits System.Windows.Forms.Form
 
-    Public Sub TransData(ByVal s As String, Optional ByVal u As String = "")      'Daten von ShowExpl uebernehmen (=Ausfuellen der Controls)
-        If s.Length > 0 Then
-            Dim i As String()
+    Public Sub TransData(ByVal sName As String, Optional ByVal sValue As String = "")      'Daten von ShowExpl uebernehmen (=Ausfuellen der Controls)
+        If sName.Length > 0 Then
+            Dim asPart As String()
             Dim sExp As String
-            Select Case s
+            Select Case sName
                 Case "GedFile"
-                    txtGedDatei.Text = u
+                    txtGedDatei.Text = sValue
                     CheckGedFileExists()
                 Case "SourSelect"
                     ' Thirteen extra separators guarantee at least 14 parts after Split, so
-                    ' indices 0 to 12 exist even when u is short or empty; surplus parts are
+                    ' indices 0 to 12 exist even when sValue is short or empty; surplus parts are
                     ' ignored.
-                    i = (u & "¤¤¤¤¤¤¤¤¤¤¤¤¤").Split(CChar("¤"))
+                    asPart = (sValue & "¤¤¤¤¤¤¤¤¤¤¤¤¤").Split(CChar("¤"))
                     ' The flag string is written in pairs (Indi, Fam, Record, Embed, Lvl1,
                     ' LvlAll). Only the second of each pair is read, at positions 1, 3 and 5, and
                     ' the partner button is derived. Example: "010101" gives Fam, Embed and
                     ' LvlAll. Padding with "0" makes missing flags read as unchecked.
-                    sExp = i(0).PadRight(6, CChar("0"))
+                    sExp = asPart(0).PadRight(6, CChar("0"))
                     rdbFam.Checked = "1" = sExp.Chars(1)
                     rdbIndi.Checked = Not rdbFam.Checked
                     rdbEmbed.Checked = "1" = sExp.Chars(3)
@@ -30,35 +30,35 @@ Partial Public Class frmSourPerson
                     rdbLvl1.Checked = Not rdbLvlAll.Checked
                     ' An empty field counts as index 0, and the value is clamped to 0..11.
                     ' Example: "" gives 0, "15" gives 11, "-3" gives 0.
-                    cmbTag1.SelectedIndex = Math.Min(11, Math.Max(0, CInt((IIf(i(1).Length = 0, 0, i(1))))))
-                    cmbTag2.SelectedIndex = Math.Min(11, Math.Max(0, CInt((IIf(i(3).Length = 0, 0, i(3))))))
-                    txtSour1.Text = i(2)
-                    txtSour2.Text = i(4)
-                    cmbTag3.SelectedIndex = Math.Min(11, Math.Max(0, CInt((IIf(i(5).Length = 0, 0, i(5))))))
-                    cmbTag4.SelectedIndex = Math.Min(11, Math.Max(0, CInt((IIf(i(7).Length = 0, 0, i(7))))))
-                    txtSour3.Text = i(6)
-                    txtSour4.Text = i(8)
-                    cmbTag5.SelectedIndex = Math.Min(11, Math.Max(0, CInt((IIf(i(9).Length = 0, 0, i(9))))))
-                    cmbTag6.SelectedIndex = Math.Min(11, Math.Max(0, CInt((IIf(i(11).Length = 0, 0, i(11))))))
-                    txtSour5.Text = i(10)
-                    txtSour6.Text = i(12)
+                    cmbTag1.SelectedIndex = Math.Min(11, Math.Max(0, CInt((IIf(asPart(1).Length = 0, 0, asPart(1))))))
+                    cmbTag2.SelectedIndex = Math.Min(11, Math.Max(0, CInt((IIf(asPart(3).Length = 0, 0, asPart(3))))))
+                    txtSour1.Text = asPart(2)
+                    txtSour2.Text = asPart(4)
+                    cmbTag3.SelectedIndex = Math.Min(11, Math.Max(0, CInt((IIf(asPart(5).Length = 0, 0, asPart(5))))))
+                    cmbTag4.SelectedIndex = Math.Min(11, Math.Max(0, CInt((IIf(asPart(7).Length = 0, 0, asPart(7))))))
+                    txtSour3.Text = asPart(6)
+                    txtSour4.Text = asPart(8)
+                    cmbTag5.SelectedIndex = Math.Min(11, Math.Max(0, CInt((IIf(asPart(9).Length = 0, 0, asPart(9))))))
+                    cmbTag6.SelectedIndex = Math.Min(11, Math.Max(0, CInt((IIf(asPart(11).Length = 0, 0, asPart(11))))))
+                    txtSour5.Text = asPart(10)
+                    txtSour6.Text = asPart(12)
 
                 Case "PersSelect"
                     ' Five extra separators guarantee the six parts read below.
-                    i = (u & "¤¤¤¤¤").Split(CChar("¤"))
-                    txtPersGN.Text = i(0)
-                    txtPersSN.Text = i(1)
-                    txtPersRel.Text = i(2)
-                    txtPersSex.Text = i(3)
-                    txtPersNote.Text = i(4)
+                    asPart = (sValue & "¤¤¤¤¤").Split(CChar("¤"))
+                    txtPersGN.Text = asPart(0)
+                    txtPersSN.Text = asPart(1)
+                    txtPersRel.Text = asPart(2)
+                    txtPersSex.Text = asPart(3)
+                    txtPersNote.Text = asPart(4)
                     ' A missing flag pads to "0", so the checkbox ends up unchecked.
-                    sExp = i(5).PadRight(1, CChar("0"))
+                    sExp = asPart(5).PadRight(1, CChar("0"))
                     chkPersNoteLvl1.Checked = "1" = sExp.Chars(0)
 
                 Case "PlacSelect"
                     ' Two extra separators guarantee parts 0 to 2.
-                    i = (u & "¤¤").Split(CChar("¤"))
-                    sExp = i(0).PadRight(6, CChar("0"))
+                    asPart = (sValue & "¤¤").Split(CChar("¤"))
+                    sExp = asPart(0).PadRight(6, CChar("0"))
                     chkPlacBir.Checked = "1" = sExp.Chars(0)
                     chkPlacDea.Checked = "1" = sExp.Chars(1)
                     chkPlacMar.Checked = "1" = sExp.Chars(2)
@@ -74,28 +74,28 @@ Partial Public Class frmSourPerson
                         nudPlacBue.Value = 0
                         FillGrpBox(0)
                     End Try
-                    txtPlac.Text = i(1)
+                    txtPlac.Text = asPart(1)
                     ' An empty third field takes the default text from sPlacBue at the current
                     ' count. So every count the control allows must be a valid index into
                     ' sPlacBue.
-                    txtPlacBue.Text = CType(IIf(i(2) = "", sPlacBue(Convert.ToInt32(nudPlacBue.Value)), i(2)), String)
+                    txtPlacBue.Text = CType(IIf(asPart(2) = "", sPlacBue(Convert.ToInt32(nudPlacBue.Value)), asPart(2)), String)
 
                 Case "DateSelect"
-                    i = (u & "¤¤").Split(CChar("¤"))
-                    sExp = i(0).PadRight(3, CChar("0"))
+                    asPart = (sValue & "¤¤").Split(CChar("¤"))
+                    sExp = asPart(0).PadRight(3, CChar("0"))
                     chkDateBir.Checked = "1" = sExp.Chars(0)
                     chkDateDea.Checked = "1" = sExp.Chars(1)
                     chkDateMar.Checked = "1" = sExp.Chars(2)
-                    txtDate1.Text = i(1)
-                    txtDate2.Text = i(2)
+                    txtDate1.Text = asPart(1)
+                    txtDate2.Text = asPart(2)
 
                 Case "OutOpt"
-                    i = (u & "¤¤").Split(CChar("¤"))
-                    txtNameTitl.Text = i(0)
+                    asPart = (sValue & "¤¤").Split(CChar("¤"))
+                    txtNameTitl.Text = asPart(0)
                     ' Layout of the OutOpt flag string: 0 ColRe, 1 ColLi (not read; derived), 2
                     ' indent digit, 3 LZ digit, 4 Lvl1NL, 5 NoteNL, 6 sort, 7 date sort, 8 Id.
                     ' Padding to 9 turns missing positions into "0".
-                    sExp = i(1).PadRight(9, CChar("0"))
+                    sExp = asPart(1).PadRight(9, CChar("0"))
                     rdbColRe.Checked = "1" = sExp.Chars(0)
                     rdbColLi.Checked = Not rdbColRe.Checked
                     Try
@@ -116,12 +116,12 @@ Partial Public Class frmSourPerson
                     cmbOutSort.SelectedIndex = Math.Min(2, Math.Max(0, CInt(sExp.Chars(6).ToString())))
                     cmbOutSortDate.SelectedIndex = Math.Min(2, Math.Max(0, CInt(sExp.Chars(7).ToString())))
                     chkOutId.Checked = "1" = sExp.Chars(8)
-                    txtEliSoZei.Text = i(2)
+                    txtEliSoZei.Text = asPart(2)
 
                 Case "OutData"
                     ' Three extra separators guarantee parts 0 to 3.
-                    i = (u & "¤¤¤").Split(CChar("¤"))
-                    sExp = i(0).PadRight(6, CChar("0"))
+                    asPart = (sValue & "¤¤¤").Split(CChar("¤"))
+                    sExp = asPart(0).PadRight(6, CChar("0"))
                     chkTagOut.Checked = "1" = sExp.Chars(0)
                     chkOutFam.Checked = "1" = sExp.Chars(1)
                     rdbTagOutSup.Checked = "1" = sExp.Chars(2)
@@ -130,9 +130,9 @@ Partial Public Class frmSourPerson
                     rdbTagOutSel.Checked = Not rdbTagOutSup.Checked
                     chkLvl1Note.Checked = "1" = sExp.Chars(4)
                     chkLvl2Note.Checked = "1" = sExp.Chars(5)
-                    txtOutTagSup.Text = i(1)
-                    txtLvl1.Text = i(2)
-                    txtLvl2.Text = i(3)
+                    txtOutTagSup.Text = asPart(1)
+                    txtLvl1.Text = asPart(2)
+                    txtLvl2.Text = asPart(3)
             End Select
         End If
     End Sub
