@@ -107,8 +107,8 @@ Partial Public Class frmSourPerson
     "RELI", "FAMS", "MARR", "DIV"}
     Private aOut2O As New ArrayList From {"SOUR", "TYPE", "DATE", "PLAC"}
     Private ReadOnly sPlacBue() As String = {"", "_BUERGERORT", "HEIM", "Bürgerort", "Bürgerort", "Bürgerort"}
-    Private MskOld(6) As String
-    Private MskNew(6) As String
+    Private MskOld(MskMax) As String
+    Private MskNew(MskMax) As String
     ''' <summary>
     ''' Shared, so all form instances use one array.
     ''' </summary>

@@ -443,7 +443,7 @@ Partial Public Class frmSourPerson
         oFiW.WriteLine(lMs(46) & Text.Substring(2 + Text.IndexOf("-  ")))
         oFiW.WriteLine(lMs(47))
         ' Needs MskNew entries 0..6. Empty entries are not written.
-        For i As Byte = 0 To 6
+        For i As Byte = 0 To MskMax
             If MskNew(i).Length > 0 Then oFiW.WriteLine(MskNew(i))
         Next
         oFiW.Close()

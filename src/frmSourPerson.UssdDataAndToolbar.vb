@@ -164,7 +164,7 @@ Partial Public Class frmSourPerson
         TransMaskUssdData(MskNew)
         ' Covers exactly indices 0 to 6 of both arrays, which match the entries filled in
         ' TransMaskUssdData.
-        For i As Byte = 0 To 6
+        For i As Byte = 0 To MskMax
             If MskOld(i) <> MskNew(i) Then
                 Dim Result As DialogResult
                 Result = MessageBox.Show(lMs(42), lMs(43), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
