@@ -407,12 +407,12 @@ Partial Public Class frmSourPerson
         sTxt &= sBr & If(i > 0, grpSourSrch.Text.Substring(0, i), grpSourSrch.Text) & ":"
         ' bSourSelAnz is the number of search rows in use; only the first bSourSelAnz of the six
         ' are printed.
-        If bSourSelAnz > 0 Then sTxt &= sBr & cmbTag1.Text & sSmi & CType(ChrW(34), String) & txtSour1.Text & CType(ChrW(34), String)
-        If bSourSelAnz > 1 Then sTxt &= sBr & cmbTag2.Text & sSmi & CType(ChrW(34), String) & txtSour2.Text & CType(ChrW(34), String)
-        If bSourSelAnz > 2 Then sTxt &= sBr & cmbTag3.Text & sSmi & CType(ChrW(34), String) & txtSour3.Text & CType(ChrW(34), String)
-        If bSourSelAnz > 3 Then sTxt &= sBr & cmbTag4.Text & sSmi & CType(ChrW(34), String) & txtSour4.Text & CType(ChrW(34), String)
-        If bSourSelAnz > 4 Then sTxt &= sBr & cmbTag5.Text & sSmi & CType(ChrW(34), String) & txtSour5.Text & CType(ChrW(34), String)
-        If bSourSelAnz > 5 Then sTxt &= sBr & cmbTag6.Text & sSmi & CType(ChrW(34), String) & txtSour6.Text & CType(ChrW(34), String)
+        If bSourSelAnz > 0 Then sTxt &= sBr & cmbTag1.Text & sSmi & ChrW(34) & txtSour1.Text & ChrW(34)
+        If bSourSelAnz > 1 Then sTxt &= sBr & cmbTag2.Text & sSmi & ChrW(34) & txtSour2.Text & ChrW(34)
+        If bSourSelAnz > 2 Then sTxt &= sBr & cmbTag3.Text & sSmi & ChrW(34) & txtSour3.Text & ChrW(34)
+        If bSourSelAnz > 3 Then sTxt &= sBr & cmbTag4.Text & sSmi & ChrW(34) & txtSour4.Text & ChrW(34)
+        If bSourSelAnz > 4 Then sTxt &= sBr & cmbTag5.Text & sSmi & ChrW(34) & txtSour5.Text & ChrW(34)
+        If bSourSelAnz > 5 Then sTxt &= sBr & cmbTag6.Text & sSmi & ChrW(34) & txtSour6.Text & ChrW(34)
         oFiOut.WriteLine(sTxt & "</td>")
 
         ' Tab Personen
@@ -437,14 +437,14 @@ Partial Public Class frmSourPerson
                 ' If this is the only place option, its ", " is cut off below; otherwise it starts
                 ' a new indented line. Example: birth and this option give "Birth<br> &nbsp; …".
                 sP &= (IIf(sP = "", ", ", "<br> &nbsp; ") & chkPlacBue.Text)
-                sP &= (sSmi & lblPlacBue.Text & " " & nudPlacBue.Text & ", " & "text: " & CChar(ChrW(34)) & txtPlacBue.Text & CChar(ChrW(34)))
+                sP &= (sSmi & lblPlacBue.Text & " " & nudPlacBue.Text & ", " & "text: " & ChrW(34) & txtPlacBue.Text & ChrW(34))
             End If
             ' Removes the leading ", " of the first entry.
             If sP <> "" Then sP = sP.Substring(2)
             sTxt &= (sP & sBr)
 
             i = lblPlac.Text.IndexOf(" -")
-            sTxt &= (If(i > 0, lblPlac.Text.Substring(0, i), lblPlac.Text) & sSin & CChar(ChrW(34)) & txtPlac.Text & CChar(ChrW(34)))
+            sTxt &= (If(i > 0, lblPlac.Text.Substring(0, i), lblPlac.Text) & sSin & ChrW(34) & txtPlac.Text & ChrW(34))
         End If
 
         ' Datumsbereich 
@@ -523,10 +523,10 @@ Partial Public Class frmSourPerson
         ' Header 
         oFiOut.WriteLine("<!DOCTYPE HTML Public ""-//W3C//DTD HTML 4.01 Transitional//EN"">")
         oFiOut.WriteLine("<html><head><title>" & txtNameTitl.Text & "</title>")
-        oFiOut.WriteLine("<meta http-equiv=" & CType(ChrW(34), String) & "content-type" & CType(ChrW(34), String) & " content=" & CType(ChrW(34), String) & "text/html; charset=UTF-8" & CType(ChrW(34), String) & ">")
+        oFiOut.WriteLine("<meta http-equiv=" & ChrW(34) & "content-type" & ChrW(34) & " content=" & ChrW(34) & "text/html; charset=UTF-8" & ChrW(34) & ">")
 
         ' Header Style-Sheeting 
-        oFiOut.WriteLine("<style type=" & CType(ChrW(34), String) & "text/css" & CType(ChrW(34), String) & ">")
+        oFiOut.WriteLine("<style type=" & ChrW(34) & "text/css" & ChrW(34) & ">")
         oFiOut.WriteLine("body  { font-size:" & das(0, bRd) & "pt; font-family:Microsoft Sans Serif, Garamond, Serif; }")
         oFiOut.WriteLine("h1    { font-size:" & das(1, bRd) & "pt; font-family:Microsoft Sans Serif, Garamond, Serif; }")
         oFiOut.WriteLine("h2    { font-size:" & das(2, bRd) & "pt; font-family:Microsoft Sans Serif, Garamond, Serif; }")
@@ -540,7 +540,7 @@ Partial Public Class frmSourPerson
         oFiOut.WriteLine("</style>")
 
         ' Header ausdrucks-freundliches Style-Sheeting 
-        oFiOut.WriteLine("<style type=" & CType(ChrW(34), String) & "text/css" & CType(ChrW(34), String) & " media=" & CType(ChrW(34), String) & "print" & CType(ChrW(34), String) & ">")
+        oFiOut.WriteLine("<style type=" & ChrW(34) & "text/css" & ChrW(34) & " media=" & ChrW(34) & "print" & ChrW(34) & ">")
         oFiOut.WriteLine("body  { font-size:" & das(0, bRd + 1) & "pt; }")
         oFiOut.WriteLine("h1    { font-size:" & das(1, bRd + 1) & "pt; }")
         oFiOut.WriteLine("h2    { font-size:" & das(2, bRd + 1) & "pt; }")
@@ -553,10 +553,10 @@ Partial Public Class frmSourPerson
         oFiOut.WriteLine("</style>")
 
         ' Gesamtstruktur zurück-setzen 
-        oFiOut.WriteLine("</head><body><div align=" & CType(ChrW(34), String) & "center" & CType(ChrW(34), String) & ">")
+        oFiOut.WriteLine("</head><body><div align=" & ChrW(34) & "center" & ChrW(34) & ">")
 
         ' Titelzeile 
-        oFiOut.WriteLine("<h1><a name=" & CChar(ChrW(34)) & "top" & CChar(ChrW(34)) & "></a>" & txtNameTitl.Text & "</h1>")
+        oFiOut.WriteLine("<h1><a name=" & ChrW(34) & "top" & ChrW(34) & "></a>" & txtNameTitl.Text & "</h1>")
         oFiOut.WriteLine("")
 
     End Sub
@@ -573,17 +573,17 @@ Partial Public Class frmSourPerson
 
         ' Fusszeile Kopf, Link 
         iP = Text.IndexOf("  -  ")
-        oFiOut.WriteLine("<hr size=" & CType(ChrW(34), String) & "4" & CType(ChrW(34), String) & " width=" & CType(ChrW(34), String) & "80%" & CType(ChrW(34), String) & ">")
+        oFiOut.WriteLine("<hr size=" & ChrW(34) & "4" & ChrW(34) & " width=" & ChrW(34) & "80%" & ChrW(34) & ">")
         oFiOut.WriteLine("<!-- V: " & PgmVers & " -->")
-        oFiOut.WriteLine("<div align=" & CChar(ChrW(34)) & "center" & CChar(ChrW(34)) & "><a name=" & CType(ChrW(34), String) & "bot" & CType(ChrW(34), String) & "></a>")
+        oFiOut.WriteLine("<div align=" & ChrW(34) & "center" & ChrW(34) & "><a name=" & ChrW(34) & "bot" & ChrW(34) & "></a>")
         oFiOut.WriteLine(lMs(34) & "<b>" & Me.Text.Substring(iP + 5) & "</b>")
-        oFiOut.WriteLine(CStr("<p" & ">") + "<" & "span style=" & CChar(ChrW(34)) & "font-size:xx-small; font-style:italic; line-height:95%" & CChar(ChrW(34)) & ">")
+        oFiOut.WriteLine("<p><span style=" & ChrW(34) & "font-size:xx-small; font-style:italic; line-height:95%" & ChrW(34) & ">")
 
         ' Fusszeile Datum 
         sF = Date.Now.Day.ToString.PadLeft(2, "0"c) & "." & Date.Now.Month.ToString.PadLeft(2, "0"c) & "." & Date.Now.Year
 
         ' Fusszeile Kritik, Autor 
-        oFiOut.WriteLine(InsDat(lMs(35), sF, "<a href=" & CChar(ChrW(34)) & sHomeP & "gedcom" & CChar(ChrW(34)) & " target=" & CChar(ChrW(34)) & "_blank" & CChar(ChrW(34)) & ">" & sPgmName & "</a> &copy; V: " & PgmVers, "Max Mustermann", ""))
+        oFiOut.WriteLine(InsDat(lMs(35), sF, "<a href=" & ChrW(34) & sHomeP & "gedcom" & ChrW(34) & " target=" & ChrW(34) & "_blank" & ChrW(34) & ">" & sPgmName & "</a> &copy; V: " & PgmVers, "Max Mustermann", ""))
 
         ' Fusszeile GedcomDatei 
         oFiOut.WriteLine(InsDat(lMs(36), Path.GetFileName(sGedFile), "", "", "") & "</span></p></div>")

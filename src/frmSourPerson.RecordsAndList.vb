@@ -90,7 +90,7 @@ Partial Public Class frmSourPerson
           ' and split into {"a","b"}. One id found in aIdS counts as a hit, so ScanSourRec must
           ' have filled aIdS first.
           If sDaF(5, iB).StartsWith(sR) Then
-            Dim asSo() As String = sDaF(5, iB).Trim(CChar("¤")).Split(CChar("¤"))
+            Dim asSo() As String = sDaF(5, iB).Trim("¤"c).Split("¤"c)
             For i = 0 To asSo.Length - 1
               If aIdS.IndexOf(asSo(i)) >= 0 Then
                 iC += 1
@@ -112,7 +112,7 @@ Partial Public Class frmSourPerson
       If boTagSel(3) = True Then
         If sDaF(7, iB) <> "" Then
           If sDaF(7, iB).StartsWith(sR) Then
-            Dim asSo() As String = sDaF(7, iB).Trim(CChar("¤")).Split(CChar("¤"))
+            Dim asSo() As String = sDaF(7, iB).Trim("¤"c).Split("¤"c)
             For i = 0 To asSo.Length - 1
               ' Relies on aIdNS, which ScanNoteRec fills.
               If aIdNS.IndexOf(asSo(i)) >= 0 Then
@@ -222,7 +222,7 @@ Partial Public Class frmSourPerson
 
           If sDaR(3, iB).StartsWith(sR) Then
 
-            Dim asSo() As String = sDaR(3, iB).Trim(CChar("¤")).Split(CChar("¤"))
+            Dim asSo() As String = sDaR(3, iB).Trim("¤"c).Split("¤"c)
 
             For i As Integer = 0 To asSo.Length - 1
               ' Relies on aIdNR, which ScanNoteRec fills.
@@ -278,7 +278,7 @@ Partial Public Class frmSourPerson
         If sDaS(3, iB) <> "" Then
 
           If sDaS(3, iB).StartsWith(sR) Then
-            Dim asSo() As String = sDaS(3, iB).Trim(CChar("¤")).Split(CChar("¤"))
+            Dim asSo() As String = sDaS(3, iB).Trim("¤"c).Split("¤"c)
             For i = 0 To asSo.Length - 1
               If aIdNS.IndexOf(asSo(i)) >= 0 Then
                 iC += 1
@@ -313,7 +313,7 @@ Partial Public Class frmSourPerson
       If boTagSel(7) = True Then
         If sDaS(7, iB) <> "" Then
           If sDaS(7, iB).StartsWith(sR) Then
-            Dim asSo() As String = sDaS(7, iB).Trim(CChar("¤")).Split(CChar("¤"))
+            Dim asSo() As String = sDaS(7, iB).Trim("¤"c).Split("¤"c)
             For i = 0 To asSo.Length - 1
               If aIdND.IndexOf(asSo(i)) >= 0 Then
                 iC += 1
@@ -329,7 +329,7 @@ Partial Public Class frmSourPerson
       'neu (160431)
       If boRep AndAlso sDaS(8, iB) <> "" Then
         If sDaS(8, iB).StartsWith(sR) Then  'Repo gefunden
-          Dim asSo() As String = sDaS(8, iB).Trim(CChar("¤")).Split(CChar("¤"))
+          Dim asSo() As String = sDaS(8, iB).Trim("¤"c).Split("¤"c)
           For i = 0 To asSo.Length - 1
             If aIdR.IndexOf(asSo(i)) >= 0 Then
               iC += 1 : Exit For
@@ -527,7 +527,7 @@ Partial Public Class frmSourPerson
 
       aSkipTag = aSkipTagO.Clone
       If rdbTagOutSup.Checked AndAlso txtOutTagSup.Text.Length > 0 Then
-        aSkipTag.AddRange(txtOutTagSup.Text.Trim(CChar(";")).Split(CChar(";")))
+        aSkipTag.AddRange(txtOutTagSup.Text.Trim(";"c).Split(";"c))
       End If
       ' Sorted here because the BinarySearch calls below need a sorted list.
       aSkipTag.Sort()
@@ -546,14 +546,14 @@ Partial Public Class frmSourPerson
         'Vorlage Pers Hauptebene
         aOut1 = aOut1O.Clone()
         If chkLvl1Note.Checked Then aOut1.Add("NOTE")
-        If txtLvl1.Text.Length > 0 Then aOut1.AddRange(txtLvl1.Text.Trim(CChar(";")).Split(CChar(";")))
+        If txtLvl1.Text.Length > 0 Then aOut1.AddRange(txtLvl1.Text.Trim(";"c).Split(";"c))
         aOut1 = ReduceMulti2One(aOut1)
         boFamc = aOut1.BinarySearch("FAMC") > -1              'option FAMC
 
         'Vorlage Fam oder 2. Ebene
         aOut2 = aOut2O.Clone()
         If chkLvl2Note.Checked Then aOut2.Add("NOTE")
-        If txtLvl2.Text.Length > 0 Then aOut2.AddRange(txtLvl2.Text.Trim(CChar(";")).Split(CChar(";")))
+        If txtLvl2.Text.Length > 0 Then aOut2.AddRange(txtLvl2.Text.Trim(";"c).Split(";"c))
         aOut2 = ReduceMulti2One(aOut2)
 
       End If

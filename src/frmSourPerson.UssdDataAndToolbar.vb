@@ -16,12 +16,12 @@ Partial Public Class frmSourPerson
                     ' Thirteen extra separators guarantee at least 14 parts after Split, so
                     ' indices 0 to 12 exist even when sValue is short or empty; surplus parts are
                     ' ignored.
-                    asPart = (sValue & "¤¤¤¤¤¤¤¤¤¤¤¤¤").Split(CChar("¤"))
+                    asPart = (sValue & "¤¤¤¤¤¤¤¤¤¤¤¤¤").Split("¤"c)
                     ' The flag string is written in pairs (Indi, Fam, Record, Embed, Lvl1,
                     ' LvlAll). Only the second of each pair is read, at positions 1, 3 and 5, and
                     ' the partner button is derived. Example: "010101" gives Fam, Embed and
                     ' LvlAll. Padding with "0" makes missing flags read as unchecked.
-                    sExp = asPart(0).PadRight(6, CChar("0"))
+                    sExp = asPart(0).PadRight(6, "0"c)
                     rdbFam.Checked = "1" = sExp.Chars(1)
                     rdbIndi.Checked = Not rdbFam.Checked
                     rdbEmbed.Checked = "1" = sExp.Chars(3)
@@ -45,20 +45,20 @@ Partial Public Class frmSourPerson
 
                 Case "PersSelect"
                     ' Five extra separators guarantee the six parts read below.
-                    asPart = (sValue & "¤¤¤¤¤").Split(CChar("¤"))
+                    asPart = (sValue & "¤¤¤¤¤").Split("¤"c)
                     txtPersGN.Text = asPart(0)
                     txtPersSN.Text = asPart(1)
                     txtPersRel.Text = asPart(2)
                     txtPersSex.Text = asPart(3)
                     txtPersNote.Text = asPart(4)
                     ' A missing flag pads to "0", so the checkbox ends up unchecked.
-                    sExp = asPart(5).PadRight(1, CChar("0"))
+                    sExp = asPart(5).PadRight(1, "0"c)
                     chkPersNoteLvl1.Checked = "1" = sExp.Chars(0)
 
                 Case "PlacSelect"
                     ' Two extra separators guarantee parts 0 to 2.
-                    asPart = (sValue & "¤¤").Split(CChar("¤"))
-                    sExp = asPart(0).PadRight(6, CChar("0"))
+                    asPart = (sValue & "¤¤").Split("¤"c)
+                    sExp = asPart(0).PadRight(6, "0"c)
                     chkPlacBir.Checked = "1" = sExp.Chars(0)
                     chkPlacDea.Checked = "1" = sExp.Chars(1)
                     chkPlacMar.Checked = "1" = sExp.Chars(2)
@@ -81,8 +81,8 @@ Partial Public Class frmSourPerson
                     txtPlacBue.Text = CType(IIf(asPart(2) = "", sPlacBue(Convert.ToInt32(nudPlacBue.Value)), asPart(2)), String)
 
                 Case "DateSelect"
-                    asPart = (sValue & "¤¤").Split(CChar("¤"))
-                    sExp = asPart(0).PadRight(3, CChar("0"))
+                    asPart = (sValue & "¤¤").Split("¤"c)
+                    sExp = asPart(0).PadRight(3, "0"c)
                     chkDateBir.Checked = "1" = sExp.Chars(0)
                     chkDateDea.Checked = "1" = sExp.Chars(1)
                     chkDateMar.Checked = "1" = sExp.Chars(2)
@@ -90,12 +90,12 @@ Partial Public Class frmSourPerson
                     txtDate2.Text = asPart(2)
 
                 Case "OutOpt"
-                    asPart = (sValue & "¤¤").Split(CChar("¤"))
+                    asPart = (sValue & "¤¤").Split("¤"c)
                     txtNameTitl.Text = asPart(0)
                     ' Layout of the OutOpt flag string: 0 ColRe, 1 ColLi (not read; derived), 2
                     ' indent digit, 3 LZ digit, 4 Lvl1NL, 5 NoteNL, 6 sort, 7 date sort, 8 Id.
                     ' Padding to 9 turns missing positions into "0".
-                    sExp = asPart(1).PadRight(9, CChar("0"))
+                    sExp = asPart(1).PadRight(9, "0"c)
                     rdbColRe.Checked = "1" = sExp.Chars(0)
                     rdbColLi.Checked = Not rdbColRe.Checked
                     Try
@@ -120,8 +120,8 @@ Partial Public Class frmSourPerson
 
                 Case "OutData"
                     ' Three extra separators guarantee parts 0 to 3.
-                    asPart = (sValue & "¤¤¤").Split(CChar("¤"))
-                    sExp = asPart(0).PadRight(6, CChar("0"))
+                    asPart = (sValue & "¤¤¤").Split("¤"c)
+                    sExp = asPart(0).PadRight(6, "0"c)
                     chkTagOut.Checked = "1" = sExp.Chars(0)
                     chkOutFam.Checked = "1" = sExp.Chars(1)
                     rdbTagOutSup.Checked = "1" = sExp.Chars(2)
