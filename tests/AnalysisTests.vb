@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports Xunit
 
-''' <summary>Jobs 10 and 11: Start reads the GEDCOM file, selects the persons and lists them.</summary>
+''' <summary>Start reads the GEDCOM file, selects the persons and lists them.</summary>
 Public Class AnalysisTests
 
     Private Const Tree As String =

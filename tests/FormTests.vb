@@ -3,7 +3,7 @@ Imports System.IO
 Imports System.Windows.Forms
 Imports Xunit
 
-''' <summary>The jobs of the form around the analysis, each behind the licence check.</summary>
+''' <summary>What the form does around the analysis, each behind the licence check.</summary>
 Public Class FormTests
 
     <Fact>

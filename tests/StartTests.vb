@@ -1,6 +1,6 @@
 Imports Xunit
 
-''' <summary>Job 1: a start shows the licence message and, after OK, ends.</summary>
+''' <summary>A start shows the licence message and, after OK, ends.</summary>
 Public Class StartTests
 
     Private Shared Function RunTool(file As String, args As String) As Process
