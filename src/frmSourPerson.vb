@@ -51,12 +51,8 @@ Partial Public Class frmSourPerson
     'Privat
     Private Const xDat As String = "999999"
     '-- Allgemeine Deklarationen (Identisch bei allen Projekten !)
-#Disable Warning IDE0044 ' Modifizierer "readonly" hinzufügen
-#Enable Warning IDE0044 ' Modifizierer "readonly" hinzufügen
     Private sIniFile As String
     Private boIniUsrDir As Boolean
-#Disable Warning IDE0044 ' Modifizierer "readonly" hinzufügen
-#Enable Warning IDE0044 ' Modifizierer "readonly" hinzufügen
     Private sLngDir As String
     Private sUssdFileLoaded As String
     Private iAnzDefFiles As Integer
