@@ -313,7 +313,7 @@ EndOfRun:
 
                         ' A record of type "T" ends the read at once; the counts, the log line and
                         ' the array trimming below still run.
-                        Case "T"c ' HEADER
+                        Case "T"c ' TRLR
                             GoTo EndOfRec
 
                         Case "I"c ' INDI
